@@ -1,0 +1,59 @@
+Imports WELNONO.WELNONOGEN
+Imports TTDataAccess.FRW.TTDataAccess
+Imports WELNONOFRW.FRW.TTDeveloper
+Imports WELNONOFRW.FRW.TTXMLMessage
+Imports WELNONOFRW.FRW.CBS_Config
+Imports WELNONOFRW.FRW.TTUnAuthorized
+Imports WELNONO.BRValidation
+
+Namespace DAL_INTACCTS
+''' <summary>
+''' Each instance builds its own set of the New objects below, and nothing here is Shared across
+''' instances.
+''' </summary>
+Public Class DAL_DividendReceiveEntry
+
+    '----- for general usage ----
+    Dim DSObj As DataSet
+    Private dsOM As New DataSet
+    Dim strLang As String = "en-US"
+    '-------------------------------------------------------------------------
+    Dim p_Result As Integer
+    Dim intResult As Integer
+    Dim colParam As Collection
+    Dim colParamName As Collection
+    ''' <summary>
+    ''' Nothing until an array is assigned, because no bounds are given.
+    ''' </summary>
+    Dim ColnEntVar() As Collection
+    Dim strTName As String
+    Dim XMLSchema As String
+
+    Dim StrRet(2) As String
+    Dim StrLclRet(2) As String
+    ''' <summary>
+    ''' Initialized to an empty ERRMSG element instead of Nothing.
+    ''' </summary>
+    Dim strerrmsg As String = "<ERRMSG></ERRMSG>"
+    '----'BOC FOR MISCELLANEOUS----
+    Dim strUnqID, strLogDtTime As String
+    Dim strUsrID, strMnuID, strScrID As String
+    Dim strLogDt As String
+    Dim strOPRTN As String
+    'EOC FOR MISCELLANEOUS
+
+
+    Dim objBSyGen As New clsWELNONOGEN
+    Dim objdb As New DataAccess
+    Dim objTxn As New DAComCon
+    Dim objTTDepr As New StrManip
+    Dim objTDll As New StrManip
+    Dim ObjTTdll As New StrManip
+    Dim objTheDll As New StrManip
+    Dim objXMLMsg As New clsXMLMessage
+    Dim objxml As New clsXMLMessage
+    Dim objBConfg As New CBS_Config
+    Dim objUnAuth As New TTUnAuthorized
+    Dim objbr As New ClsBRValidation
+End Class
+End Namespace

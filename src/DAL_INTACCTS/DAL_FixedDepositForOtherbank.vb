@@ -1,0 +1,84 @@
+Imports System.Data
+Imports System.Data.SqlClient
+Imports WELNONOFRW.FRW.TTErrorHandler
+Imports TTDataAccess.FRW.TTDataAccess
+Imports System.Data.OleDb
+Imports WELNONOFRW.FRW.CBS_Config
+Imports WELNONOFRW.FRW.TTXMLMessage
+Imports System.xml.Xsl
+
+Imports WELNONOFRW.FRW.TTDeveloper
+Imports WELNONO.WELNONOGEN
+Imports WELNONOFRW.FRW.TTUnAuthorized
+Imports WELNONOFRW.FRW.BRFunc_Proc
+Imports System.Runtime.Remoting
+
+
+Namespace DAL_INTACCTS
+''' <summary>
+''' This class does not inherit MarshalByRefObject, so it cannot be handed across a remoting
+''' boundary by reference. Its fields are shared by all calls on one instance.
+''' </summary>
+Public Class DAL_FixedDepositForOtherbank
+
+#Region "Variable Declaration Part"
+    'variable declaration
+
+    
+    Private DSObj As DataSet
+
+    Private dsOM As New DataSet
+    Private strLang As String = "en-US"
+
+    Dim p_Result As Integer
+
+    Private intResult As Integer
+    Private colParam As Collection
+    Private colParamName As Collection
+    Private ColnEntVar() As Collection
+    Private strTName As String
+
+    Private XMLSchema As String
+
+    ''' <summary>
+    ''' Upper bound 2 gives three elements, indexes 0 to 2.
+    ''' </summary>
+    Private StrRet(2) As String
+    Private StrLclRet(2) As String
+
+    ''' <summary>
+    ''' Starts as an empty ERRMSG element rather than Nothing, so it holds well-formed XML until
+    ''' reassigned.
+    ''' </summary>
+    Private strerrmsg As String = "<ERRMSG></ERRMSG>"
+
+
+    Private strUnqID As String
+    Private strLogDtTime As String
+    Private strUsrID As String
+    Private strMnuID As String
+    Private strScrID As String
+    Private strLogDt As String
+    Private strOPRTN As String
+
+
+    Dim objBSyGen As New WELNONOGEN.clsWELNONOGEN
+    Dim objdb As New TTDataAccess.FRW.TTDataAccess.DataAccess
+    Dim objTxn As New TTDataAccess.FRW.TTDataAccess.DAComCon
+    Dim objTTDepr As New StrManip
+    Dim objTDll As New StrManip
+    Dim ObjTTdll As New StrManip
+    Dim objTheDll As New StrManip
+    Dim objXMLMsg As New clsXMLMessage
+    Dim objxml As New clsXMLMessage
+    Dim objBConfg As New CBS_Config
+
+    Dim objUnAuth As New TTUnAuthorized
+    Dim objbr As New BRValidation.ClsBRValidation
+#End Region
+
+      
+End Class
+
+
+End Namespace
