@@ -38,7 +38,7 @@ Public Class DAL_BuyingEntry
     Dim strLogDt As String
     Dim strOPRTN As String
 
-    Dim objBSyGen As New clsWELNONOGEN
+    Dim objBSyGen As New clsTHEMEPROCBSGEN
     Dim objdb As New DataAccess
     Dim objTxn As New DAComCon
     Dim objTTDepr As New StrManip

@@ -40,7 +40,7 @@ Public Class DAL_CCLEXPREG
     'EOC FOR MISCELLANEOUS
 
 
-    Dim objBSyGen As New clsWELNONOGEN
+    Dim objBSyGen As New clsTHEMEPROCBSGEN
     Dim objdb As New DataAccess
     Dim objTxn As New DAComCon
     Dim objTTDepr As New StrManip

@@ -39,7 +39,7 @@ Public Class DAL_DelegationOfLoanSanctioning
     Dim strOPRTN As String
 
 
-    Dim objBSyGen As New clsWELNONOGEN
+    Dim objBSyGen As New clsTHEMEPROCBSGEN
     Dim objdb As New DataAccess
     Dim objTxn As New DAComCon
     Dim objTTDepr As New StrManip

@@ -46,7 +46,7 @@ Public Class DAL_FileReviewupto15lakhs
     Private strOPRTN As String
     Private strxmlstring As String
 
-    Dim objBSyGen As New WELNONOGEN.clsWELNONOGEN
+    Dim objBSyGen As New THEMEPROCBSGEN.clsTHEMEPROCBSGEN
     Dim objdb As New TTDataAccess.FRW.TTDataAccess.DataAccess
     Dim objTxn As New TTDataAccess.FRW.TTDataAccess.DAComCon
     Dim objTTDepr As New StrManip

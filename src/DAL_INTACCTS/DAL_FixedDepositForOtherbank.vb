@@ -62,7 +62,7 @@ Public Class DAL_FixedDepositForOtherbank
     Private strOPRTN As String
 
 
-    Dim objBSyGen As New WELNONOGEN.clsWELNONOGEN
+    Dim objBSyGen As New THEMEPROCBSGEN.clsTHEMEPROCBSGEN
     Dim objdb As New TTDataAccess.FRW.TTDataAccess.DataAccess
     Dim objTxn As New TTDataAccess.FRW.TTDataAccess.DAComCon
     Dim objTTDepr As New StrManip

@@ -22,7 +22,7 @@ Public Class DAL_HOOpeningEntry : Inherits MarshalByRefObject
 #Region "Variable Declaration Part"
 
     Private objTDll As New StrManip
-    Dim objBnkSys As New DAL_WELNONO.clsWELNONO
+    Dim objBnkSys As New DAL_THEMEPROCBS.clsTHEMEPROCBS
     Dim objTxn As New DAComCon
     Dim objErr As ErrorHandler
     Dim objSeq As clsDAL_SeqCreator

@@ -30,7 +30,7 @@ Public Class DAL_EducationAid
     Dim strOPRTN As String
     'EOC FOR MISCELLANEOUS
 
-    Dim objBSyGen As New clsWELNONOGEN
+    Dim objBSyGen As New clsTHEMEPROCBSGEN
     Dim objdb As New DataAccess
     Dim objTxn As New DAComCon
     Dim objTTDepr As New StrManip

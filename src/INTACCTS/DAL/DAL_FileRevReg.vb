@@ -24,7 +24,7 @@ Namespace INTACCTS.DAL
 Public Class DAL_FileRevReg : Inherits MarshalByRefObject
 
     Private objTDll As New StrManip
-    Dim objBnkSys As New WELNONO.DAL_WELNONO.clsWELNONO
+    Dim objBnkSys As New WELNONO.DAL_THEMEPROCBS.clsTHEMEPROCBS
     Dim objTxn As New DAComCon
     ''' <summary>
     ''' Declared without New, so it stays Nothing until something assigns it.

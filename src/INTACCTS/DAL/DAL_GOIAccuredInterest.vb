@@ -17,7 +17,7 @@ Namespace INTACCTS.DAL
 Public Class DAL_GOIAccuredInterest : Inherits MarshalByRefObject
 
     Private objTDll As New StrManip
-    Dim objBnkSys As New WELNONO.DAL_WELNONO.clsWELNONO
+    Dim objBnkSys As New WELNONO.DAL_THEMEPROCBS.clsTHEMEPROCBS
     Dim objTxn As New DAComCon
     ''' <summary>
     ''' Declared without New, so it is Nothing until assigned.

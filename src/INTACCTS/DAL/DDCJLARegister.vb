@@ -15,7 +15,7 @@ Namespace INTACCTS.DAL
         Inherits System.MarshalByRefObject
 
         Private objTDll As New StrManip
-        Private objBnkSys As New clsWELNONO
+        Private objBnkSys As New clsTHEMEPROCBS
         Private objTxn As New DAComCon
         ''' <summary>
         ''' Declared without New, so objSeq is Nothing until an instance is assigned.
@@ -76,13 +76,13 @@ Namespace INTACCTS.DAL
 Public Class DAL_DebenAndBondsSelling
     Inherits System.MarshalByRefObject
     Private objTDll As New StrManip
-    Private objBnkSys As New clsWELNONO
+    Private objBnkSys As New clsTHEMEPROCBS
     Private objTxn As New DAComCon
     ''' <summary>
     ''' objSeq has no New and is Nothing until assigned.
     ''' </summary>
-    Private objSeq As WELNONOFRW.FRW.TTSeqCreator.clsDAL_SeqCreator
-    Private objXMLMsg As New WELNONOFRW.FRW.TTXMLMessage.clsXMLMessage
+    Private objSeq As THEMEPROCBSFRW.FRW.TTSeqCreator.clsDAL_SeqCreator
+    Private objXMLMsg As New THEMEPROCBSFRW.FRW.TTXMLMessage.clsXMLMessage
     Private DSObj As DataSet
     Private colResult() As Collection
     Private colParam As Collection
