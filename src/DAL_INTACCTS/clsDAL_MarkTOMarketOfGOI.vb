@@ -169,7 +169,7 @@ Public Class clsDAL_MarkTOMarketOfGOI
             With objseq
                 strCurVal = .GetCurrentValue(struniqueid, strPurpose, "")
                 If strCurVal = "" Then
-                    .InitializeSeqProperties(struniqueid, strPurpose, 1, 1, CShort("100000"), "", "", "", "", "", 0, 0)
+                    .InitializeSeqProperties(struniqueid, strPurpose, 1, 1, CInt("100000"), "", "", "", "", "", 0, 0)
                 End If
                 strNxtVal = .GetNextValue(struniqueid, strPurpose, "")
                 ' When CusID differs from the current value, the next value fetched above is
