@@ -25,6 +25,8 @@ Public Class BusinessRuleTests
         Assert.Equal(New String() {"-1", "<ERRMSG>Customer is new</ERRMSG>", Nothing}, check("BR2", "NEW", "False"))
         Assert.Equal(New String() {"0", "<ERRMSG>Customer is new</ERRMSG>", Nothing}, check("BR2", "NEW", "True"))
         Assert.Equal("0", check("NORULES", "BLOCKED", "False")(0))
+        ' Escaped angle brackets in a value stay text for the validator.
+        Assert.Equal("0", check("BR1", "A. Kumar &lt;Jr&gt;", "False")(0))
     End Sub
 
     <Theory>

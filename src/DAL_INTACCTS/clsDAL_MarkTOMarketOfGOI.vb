@@ -113,10 +113,6 @@ Public Class clsDAL_MarkTOMarketOfGOI
             strCrtdBy = objTHEMEPROCBSGEN.FnRtnEntColValue(colnEntVar, "evUsrId")
             strCrtdDtTime = objTHEMEPROCBSGEN.FnRtnEntColValue(colnEntVar, "evDateTime")
             strxmlstring = ObjTTdll.FnDSToXML(ds)
-            ' Entities are turned back into angle brackets after serialization, so markup held in
-            ' values reaches the rule validation as tags.
-            strxmlstring = Replace(strxmlstring, "&gt;", ">")
-            strxmlstring = Replace(strxmlstring, "&lt;", "<")
             ' CBool throws InvalidCastException unless AllowOverride is "True", "False" or
             ' numeric.
             StrLclRet = objBr.FnBrValidation(strscreen, strxmlstring, mode, struniqueid, strlang, CBool(AllowOverride), ScrXmlCaption, strCrtdDtTime, strCrtdBy, "", "")

@@ -141,10 +141,6 @@ Public Class DAL_Sarfaesi
             strCrtdBy = objTHEMEPROCBSGEN.FnRtnEntColValue(colnEntVar, "evUsrId")
             strCrtdDtTime = objTHEMEPROCBSGEN.FnRtnEntColValue(colnEntVar, "evDateTime")
             strxmlstring = ObjTTdll.FnDSToXML(ds)
-            ' Turns escaped angle brackets back into literal ones before validation, so
-            ' "&lt;A&gt;" becomes "<A>".
-            strxmlstring = Replace(strxmlstring, ("&gt;"), ">")
-            strxmlstring = Replace(strxmlstring, ("&lt;"), "<")
 
             'Modified on 21/01/2012
             StrLclRet = objBr.FnBrValidation(strscreen, strxmlstring, mode, struniqueid, strlang, AllowOverride, ScrXmlCaption, strCrtdDtTime, strCrtdBy)
