@@ -54,11 +54,13 @@ Public Class CustomerTests
     Sub CustomerIdGeneration(ByVal t As Type)
         Dim dal As Object = Activator.CreateInstance(t)
         Dim strPurpose As String = "CUSID-" & t.Name
-        Assert.Equal("1", CStr(dal.FuncGenCusIDChk("U1", "X", strPurpose & "-A")(1)))
-        Assert.Equal("1", CStr(dal.FuncGenCusIDChk("U1", "X", strPurpose)(1)))
+        Assert.Equal(New String() {"-1", "1", Nothing}, dal.FuncGenCusIDChk("U1", "X", strPurpose & "-A"))
+        Dim strFirst() As String = dal.FuncGenCusIDChk("U1", "X", strPurpose)
         Assert.Equal("2", CStr(dal.FuncGenCusIDChk("U1", "X", strPurpose)(1)))
+        ' Each call returns its own array.
+        Assert.Equal("1", strFirst(1))
         ' A CusID equal to the current value uses no new number.
-        Assert.Null(dal.FuncGenCusIDChk("U1", "2", strPurpose))
+        Assert.Equal(New String() {"-1", "2", Nothing}, dal.FuncGenCusIDChk("U1", "2", strPurpose))
         Assert.Equal("3", CStr(dal.FuncGenCusIDChk("U1", "X", strPurpose)(1)))
         Assert.Equal("2", CStr(dal.FuncGenCusIDChk("U1", "X", strPurpose & "-A")(1)))
     End Sub

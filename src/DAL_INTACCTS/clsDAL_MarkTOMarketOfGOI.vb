@@ -132,10 +132,10 @@ Public Class clsDAL_MarkTOMarketOfGOI
     End Property
 
     ''' <summary>
-    ''' The array returned is the StrLclRet field itself, which FuncGenCusIDChk also writes, not a
-    ''' fresh copy. On the "0" paths index 1 keeps whatever it held before.
+    ''' "-1" means branch rows were found and index 1 holds the XML; "0" means nothing was found.
     ''' </summary>
     Public Function Fn_sSelBrName(ByVal struniqueid As String, ByVal strBrID As String) As String()
+        Dim StrLclRet(2) As String
         Try
             DSobj = New DataSet
             colParam = New Collection
@@ -161,6 +161,7 @@ Public Class clsDAL_MarkTOMarketOfGOI
 
     Public Function FuncGenCusIDChk(ByVal struniqueid As String, ByVal CusID As String, ByVal strPurpose As String) As String()
         Dim strCurVal, strNxtVal As String
+        Dim StrLclRet(2) As String
         Try
             With objseq
                 strCurVal = .GetCurrentValue(struniqueid, strPurpose, "")
@@ -169,14 +170,16 @@ Public Class clsDAL_MarkTOMarketOfGOI
                 End If
                 strNxtVal = .GetNextValue(struniqueid, strPurpose, "")
                 ' When CusID differs from the current value, the next value fetched above is
-                ' stored and index 1 returns the value read back afterwards. Index 0 is not set.
+                ' stored, else the current one is kept. Index 1 returns the value read back
+                ' afterwards, and index 0 is "-1".
                 If CusID = strCurVal Then
                     .SetNextValue(struniqueid, strCurVal, strPurpose, "", "")
                 Else
                     .SetNextValue(struniqueid, strNxtVal, strPurpose, "", "")
-                    StrLclRet(1) = .GetCurrentValue(struniqueid, strPurpose, "")
-                    Return StrLclRet
                 End If
+                StrLclRet(0) = "-1"
+                StrLclRet(1) = .GetCurrentValue(struniqueid, strPurpose, "")
+                Return StrLclRet
             End With
         Catch ex As Exception
             Throw

@@ -167,6 +167,7 @@ Public Class DAL_Sarfaesi
     ''' "-1" means branch rows were found and element 1 holds the XML; "0" means nothing was found.
     ''' </summary>
     Public Function Fn_sSelBrName(ByVal struniqueid As String, ByVal strBrID As String) As String()
+        Dim StrLclRet(2) As String
         Try
             DSobj = New DataSet
 
@@ -198,6 +199,7 @@ Public Class DAL_Sarfaesi
     ''' Issues customer IDs from a sequence kept per strPurpose.
     ''' </summary>
     Public Function FuncGenCusIDChk(ByVal struniqueid As String, ByVal CusID As String, ByVal strPurpose As String) As String()
+        Dim StrLclRet(2) As String
         Try
             With objseq
                 Dim strcurvalue As String
@@ -211,16 +213,17 @@ Public Class DAL_Sarfaesi
                 Dim strnxtvalue As String
                 strnxtvalue = .GetNextValue(struniqueid, strPurpose)
                 ' If the caller already holds the current value, the sequence is set back to it so
-                ' no new number is used. This branch returns Nothing.
+                ' no new number is used.
                 If CusID = strcurvalue Then
                     .SetNextValue(struniqueid, strcurvalue, strPurpose)
                 Else
                     .SetNextValue(struniqueid, strnxtvalue, strPurpose)
-                    ' The ID is read back after SetNextValue, so the stored value is returned.
-                    ' Element 0 is not set.
-                    StrLclRet(1) = .GetCurrentValue(struniqueid, strPurpose)
-                    Return StrLclRet
                 End If
+                ' The ID is read back after SetNextValue, so the stored value is returned in
+                ' element 1, with "-1" in element 0.
+                StrLclRet(0) = "-1"
+                StrLclRet(1) = .GetCurrentValue(struniqueid, strPurpose)
+                Return StrLclRet
             End With
         Catch ex As Exception
             Throw
