@@ -4,13 +4,13 @@ Imports System.Data.SqlClient
 Imports TTDataAccess.FRW.TTDataAccess
 Imports THEMEPROCBSFRW.FRW
 Imports THEMEPROCBSFRW.FRW.TTXMLMessage
-Imports THEMEPROCBS.THEMEPROCBSGEN
-Imports THEMEPROCBS.BRValidation
+Imports WELNONO.THEMEPROCBSGEN
+Imports WELNONO.BRValidation
 Imports THEMEPROCBS.PackageCode
 Imports System.Linq.QueryableExtensions
 Imports System.Linq.Dynamic
 ''' <summary>
-''' This sits in namespace THEMEPROCBS, not DAL_INTACCTS like the related classes, so importing
+''' This sits in namespace WELNONO, not DAL_INTACCTS like the related classes, so importing
 ''' DAL_INTACCTS does not bring it in.
 ''' </summary>
 Public Class DAL_RelaxationLSO

@@ -7,9 +7,9 @@ Imports TTDataAccess.FRW.TTDataAccess
 Imports THEMEPROCBSFRW.FRW.TTDeveloper
 Imports THEMEPROCBSFRW.FRW.TTUnAuthorized
 Imports TTDataAccess.FRW.TTSeqCreator
-Imports THEMEPROCBS.BRValidation
+Imports WELNONO.BRValidation
 Imports THEMEPROCBS.MessageCore
-Imports THEMEPROCBS.THEMEPROCBSGEN
+Imports WELNONO.THEMEPROCBSGEN
 
 Namespace DAL_INTACCTS
     ''' <summary>

@@ -7,8 +7,8 @@ Imports TTDataAccess.FRW.TTDataAccess
 Imports THEMEPROCBSFRW.FRW.TTDeveloper
 Imports THEMEPROCBSFRW.FRW.TTUnAuthorized
 Imports TTDataAccess.FRW.TTSeqCreator
-Imports THEMEPROCBS.BRValidation
-Imports THEMEPROCBS.THEMEPROCBSGEN
+Imports WELNONO.BRValidation
+Imports WELNONO.THEMEPROCBSGEN
 
 Namespace DAL_INTACCTS
     ''' <summary>

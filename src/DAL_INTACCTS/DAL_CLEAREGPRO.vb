@@ -1,9 +1,9 @@
-Imports WELNONO.WELNONOGEN
+Imports WELNONO.THEMEPROCBSGEN
 Imports TTDataAccess.FRW.TTDataAccess
-Imports WELNONOFRW.FRW.TTDeveloper
-Imports WELNONOFRW.FRW.TTXMLMessage
-Imports WELNONOFRW.FRW.CBS_Config
-Imports WELNONOFRW.FRW.TTUnAuthorized
+Imports THEMEPROCBSFRW.FRW.TTDeveloper
+Imports THEMEPROCBSFRW.FRW.TTXMLMessage
+Imports THEMEPROCBSFRW.FRW.CBS_Config
+Imports THEMEPROCBSFRW.FRW.TTUnAuthorized
 Imports WELNONO.BRValidation
 
 

@@ -2,11 +2,11 @@ Imports System.Data
 Imports System.Data.SqlClient
 Imports TTDataAccess.FRW.TTDataAccess
 
-Imports WELNONOFRW.FRW
-Imports WELNONOFRW.FRW.TTDeveloper
-Imports WELNONOFRW.FRW.TTXMLMessage
-Imports WELNONOFRW.FRW.CBS_Config
-Imports WELNONOFRW.FRW.TTUnAuthorized
+Imports THEMEPROCBSFRW.FRW
+Imports THEMEPROCBSFRW.FRW.TTDeveloper
+Imports THEMEPROCBSFRW.FRW.TTXMLMessage
+Imports THEMEPROCBSFRW.FRW.CBS_Config
+Imports THEMEPROCBSFRW.FRW.TTUnAuthorized
 Namespace DAL_INTACCTS
 ''' <summary>
 ''' Per-instance state only. Fields are shared by all calls made on one instance.

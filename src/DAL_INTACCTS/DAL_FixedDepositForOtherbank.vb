@@ -1,16 +1,16 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports WELNONOFRW.FRW.TTErrorHandler
+Imports THEMEPROCBSFRW.FRW.TTErrorHandler
 Imports TTDataAccess.FRW.TTDataAccess
 Imports System.Data.OleDb
-Imports WELNONOFRW.FRW.CBS_Config
-Imports WELNONOFRW.FRW.TTXMLMessage
+Imports THEMEPROCBSFRW.FRW.CBS_Config
+Imports THEMEPROCBSFRW.FRW.TTXMLMessage
 Imports System.xml.Xsl
 
-Imports WELNONOFRW.FRW.TTDeveloper
-Imports WELNONO.WELNONOGEN
-Imports WELNONOFRW.FRW.TTUnAuthorized
-Imports WELNONOFRW.FRW.BRFunc_Proc
+Imports THEMEPROCBSFRW.FRW.TTDeveloper
+Imports WELNONO.THEMEPROCBSGEN
+Imports THEMEPROCBSFRW.FRW.TTUnAuthorized
+Imports THEMEPROCBSFRW.FRW.BRFunc_Proc
 Imports System.Runtime.Remoting
 
 

@@ -4,8 +4,8 @@ Imports System.Data.SqlClient
 Imports TTDataAccess.FRW.TTDataAccess
 Imports THEMEPROCBSFRW.FRW
 Imports THEMEPROCBSFRW.FRW.TTXMLMessage
-Imports THEMEPROCBS.THEMEPROCBSGEN
-Imports THEMEPROCBS.BRValidation
+Imports WELNONO.THEMEPROCBSGEN
+Imports WELNONO.BRValidation
 Imports THEMEPROCBS.PackageCode
 Imports System.Linq.QueryableExtensions
 Imports System.Linq.Dynamic

@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports THEMEPROCBS.DAL_THEMEPROCBS
+Imports WELNONO.DAL_THEMEPROCBS
 Imports TTDataAccess.FRW.TTDataAccess
 Imports TTDataAccess.FRW.TTERRORS
 Imports THEMEPROCBSFRW.FRW.TTXMLMessage
@@ -7,7 +7,7 @@ Imports THEMEPROCBSFRW.FRW.TTDeveloper
 Imports THEMEPROCBSFRW.FRW.CBS_Config
 Imports THEMEPROCBSFRW.FRW.TTSeqCreator
 Imports THEMEPROCBSFRW.FRW.TTUnAuthorized
-Imports THEMEPROCBS.BRValidation
+Imports WELNONO.BRValidation
 
 Namespace DAL_INTACCTS
 ''' <summary>

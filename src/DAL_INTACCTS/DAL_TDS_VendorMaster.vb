@@ -8,7 +8,7 @@ Imports TTDataAccess.FRW.TTDataAccess
 Imports System.Data.SqlClient
 Imports THEMEPROCBSFRW.FRW.DBUtility
 Imports THEMEPROCBSFRW.FRW.CBS_Config
-Imports THEMEPROCBS.DAL_THEMEPROCBS
+Imports WELNONO.DAL_THEMEPROCBS
 
 Namespace DAL_INTACCTS
 Public Class DAL_TDS_VendorMaster

@@ -1,16 +1,16 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports WELNONOFRW.FRW.TTErrorHandler
+Imports THEMEPROCBSFRW.FRW.TTErrorHandler
 Imports TTDataAccess.FRW.TTDataAccess
 Imports System.Data.OleDb
 
-Imports WELNONOFRW.FRW.TTXMLMessage
+Imports THEMEPROCBSFRW.FRW.TTXMLMessage
 Imports System.xml.Xsl
-Imports WELNONO.DAL_WELNONO
-Imports WELNONOFRW.FRW.TTDeveloper
-Imports WELNONO.WELNONOGEN
+Imports WELNONO.DAL_THEMEPROCBS
+Imports THEMEPROCBSFRW.FRW.TTDeveloper
+Imports WELNONO.THEMEPROCBSGEN
 Imports System.Runtime.Remoting
-Imports WELNONOFRW.FRW.TTSeqCreator
+Imports THEMEPROCBSFRW.FRW.TTSeqCreator
 Namespace DAL_Loans
 
 ''' <summary>

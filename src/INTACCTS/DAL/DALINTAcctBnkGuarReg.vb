@@ -6,9 +6,9 @@ Imports THEMEPROCBSFRW.FRW.TTXMLMessage
 Imports System.Data.OleDb
 Imports THEMEPROCBS.CUSTOMER.DAL.CUSTOMER
 Imports THEMEPROCBSFRW.FRW.TTDeveloper
-Imports THEMEPROCBS.THEMEPROCBSGEN
+Imports WELNONO.THEMEPROCBSGEN
 Imports System.Math
-Imports THEMEPROCBS.BRValidation
+Imports WELNONO.BRValidation
 Imports THEMEPROCBSFRW.FRW.TTUnAuthorized
 Imports System.DBNull
 Imports System.Exception

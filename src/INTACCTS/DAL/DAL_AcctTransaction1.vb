@@ -3,7 +3,7 @@ Imports TTDataAccess.FRW.TTDataAccess
 Imports THEMEPROCBSFRW.FRW.TTSeqCreator
 Imports THEMEPROCBSFRW.FRW.TTXMLMessage
 Imports THEMEPROCBSFRW.FRW.TTDeveloper
-Imports THEMEPROCBS.DAL_THEMEPROCBS
+Imports WELNONO.DAL_THEMEPROCBS
 
 Namespace INTACCTS.DAL
     ''' <summary>

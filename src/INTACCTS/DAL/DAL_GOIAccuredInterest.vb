@@ -1,14 +1,14 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports WELNONOFRW.FRW.TTErrorHandler
+Imports THEMEPROCBSFRW.FRW.TTErrorHandler
 Imports TTDataAccess.FRW.TTDataAccess
-Imports WELNONOFRW.FRW.TTDeveloper
-Imports WELNONOFRW.FRW.TTSeqCreator
-Imports WELNONOFRW.FRW.TTUnAuthorized
-Imports WELNONO.DAL_WELNONO
+Imports THEMEPROCBSFRW.FRW.TTDeveloper
+Imports THEMEPROCBSFRW.FRW.TTSeqCreator
+Imports THEMEPROCBSFRW.FRW.TTUnAuthorized
+Imports WELNONO.DAL_THEMEPROCBS
 
 Imports System.Runtime.Remoting
-Imports WELNONOFRW.FRW.TTXMLMessage
+Imports THEMEPROCBSFRW.FRW.TTXMLMessage
 Namespace INTACCTS.DAL
 ''' <summary>
 ''' MarshalByRefObject gives remote callers a proxy, so calls run on this instance and share its

@@ -1,11 +1,11 @@
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Imports System.Data
-Imports THEMEPROCBS.THEMEPROCBSGEN
+Imports WELNONO.THEMEPROCBSGEN
 Imports THEMEPROCBSFRW.FRW.TTDeveloper
 Imports TTDataAccess.FRW.TTDataAccess
 Imports THEMEPROCBSFRW.FRW.TTErrorHandler
-Imports THEMEPROCBS.DAL_THEMEPROCBS
+Imports WELNONO.DAL_THEMEPROCBS
 Imports THEMEPROCBSFRW.FRW.TTXMLMessage
 Imports THEMEPROCBSFRW.FRW.CBS_Config
 Imports THEMEPROCBSFRW.FRW.TTUnAuthorized

@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 Imports TTDataAccess.FRW.TTDataAccess
 Imports THEMEPROCBSFRW.FRW
 Imports THEMEPROCBSFRW.FRW.TTXMLMessage
-Imports THEMEPROCBS.THEMEPROCBSGEN
+Imports WELNONO.THEMEPROCBSGEN
 Imports System.Linq.QueryableExtensions
 Imports System.Linq.Dynamic
 Namespace INTACCTS.DAL

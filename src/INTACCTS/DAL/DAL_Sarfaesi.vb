@@ -3,13 +3,13 @@ Imports System.Data.SqlClient
 Imports THEMEPROCBSFRW.FRW.TTXMLMessage
 Imports THEMEPROCBSFRW.FRW.TTDeveloper
 Imports THEMEPROCBSFRW.FRW.TTDataAccess
-Imports THEMEPROCBS.DAL_THEMEPROCBS
+Imports WELNONO.DAL_THEMEPROCBS
 Imports THEMEPROCBSFRW.FRW.TTErrorHandler
 Imports THEMEPROCBSFRW.FRW.TTERRORS
 Imports THEMEPROCBSFRW.FRW.TTDescription
 Imports THEMEPROCBSFRW.FRW.TTSeqCreator
 Imports TTDataAccess.FRW.TTDataAccess
-Imports THEMEPROCBS.BRValidation
+Imports WELNONO.BRValidation
 
 Namespace INTACCTS.DAL
 ''' <summary>
