@@ -54,12 +54,12 @@ Public Class DAL_Topscores
     ''' case. Element 2 is never set.
     ''' </summary>
     Public Function FnFtchTopScr(ByVal uniqueid As String, ByVal Slno As String) As String()
-        Dim ErrStr(2) As String
+        Dim StrRtn(2) As String
         Try
             colParam = New Collection
             ' Added without a key, so only position identifies it and must match the procedure's
             ' parameter order.
-            colParam.Add(Slno, Nothing, Nothing, Nothing)
+            colParam.Add(Slno)
             DSObj = New DataSet
             ''------- Accepts Two Arguments SPname and Collection object -----
             DSObj = objTxn.FuncSPRtnDS(uniqueid, "HO_sFtchTopScr", colParam)
@@ -67,17 +67,17 @@ Public Class DAL_Topscores
             ' themselves produce "-1".
             If DSObj.Tables.Count > 0 Then
                 If DSObj.Tables(0).Rows.Count > 0 Then
-                    ErrStr(0) = CStr(-1)
-                    ErrStr(1) = objTDll.FnDSToXML(DSObj)
+                    StrRtn(0) = "-1"
+                    StrRtn(1) = objTDll.FnDSToXML(DSObj)
                 Else
-                    ErrStr(0) = CStr(0)
+                    StrRtn(0) = "0"
                 End If
             Else
-                ErrStr(0) = CStr(0)
+                StrRtn(0) = "0"
             End If
-            Return ErrStr
+            Return StrRtn
         Catch Excep As Exception
-            ' Failures propagate as exceptions and are not reported through ErrStr.
+            ' Failures propagate as exceptions and are not reported through StrRtn.
             Throw
         End Try
     End Function
