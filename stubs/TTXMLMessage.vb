@@ -12,7 +12,7 @@ Namespace THEMEPROCBSFRW.FRW.TTXMLMessage
         ''' ds with the message's data tables. A message that is not well-formed XML leaves both empty and
         ''' sets strerrmsg.
         ''' </summary>
-        Public Sub FuncGetXMLString(ByVal strXML As String, ByRef colnEntVar() As Collection, ByRef ds As DataSet, ByRef strerrmsg As String, Optional ByVal strOption As String = "")
+        Public Sub FuncGetXMLString(ByVal strXML As String, ByRef colnEntVar() As Collection, ByRef ds As DataSet, ByRef strerrmsg As String)
             Dim entVars As New List(Of Collection)
             ds = New DataSet
             Try

@@ -104,7 +104,7 @@ Public Class clsDAL_MarkTOMarketOfGOI
 
     Public Function FnCheckChildApprvl(ByVal struniqueid As String, ByVal strXML As String, ByVal AllowOverride As String, Optional ByVal ScrXmlCaption As String = "") As String()
         Try
-            objxml.FuncGetXMLString(strXML, colnEntVar, ds, strerrmsg, "")
+            objxml.FuncGetXMLString(strXML, colnEntVar, ds, strerrmsg)
             ' Parsing must yield at least one table, because Tables(0) throws otherwise.
             strTblName = ds.Tables(0).TableName
             strscreen = objTHEMEPROCBSGEN.FnRtnEntColValue(colnEntVar, "evMnuId")
@@ -164,21 +164,21 @@ Public Class clsDAL_MarkTOMarketOfGOI
         Dim StrLclRet(2) As String
         Try
             With objseq
-                strCurVal = .GetCurrentValue(struniqueid, strPurpose, "")
+                strCurVal = .GetCurrentValue(struniqueid, strPurpose)
                 If strCurVal = "" Then
-                    .InitializeSeqProperties(struniqueid, strPurpose, 1, 1, CInt("100000"), "", "", "", "", "", 0, 0)
+                    .InitializeSeqProperties(struniqueid, strPurpose, 1, 1, 100000)
                 End If
-                strNxtVal = .GetNextValue(struniqueid, strPurpose, "")
+                strNxtVal = .GetNextValue(struniqueid, strPurpose)
                 ' When CusID differs from the current value, the next value fetched above is
                 ' stored, else the current one is kept. Index 1 returns the value read back
                 ' afterwards, and index 0 is "-1".
                 If CusID = strCurVal Then
-                    .SetNextValue(struniqueid, strCurVal, strPurpose, "", "")
+                    .SetNextValue(struniqueid, strCurVal, strPurpose)
                 Else
-                    .SetNextValue(struniqueid, strNxtVal, strPurpose, "", "")
+                    .SetNextValue(struniqueid, strNxtVal, strPurpose)
                 End If
                 StrLclRet(0) = "-1"
-                StrLclRet(1) = .GetCurrentValue(struniqueid, strPurpose, "")
+                StrLclRet(1) = .GetCurrentValue(struniqueid, strPurpose)
                 Return StrLclRet
             End With
         Catch ex As Exception

@@ -208,7 +208,7 @@ Public Class DAL_Sarfaesi
                 ' before the next value is read.
                 If strcurvalue = "" Then
                     .InitializeSeqProperties(struniqueid, strPurpose, _
-                     1, 1, "100000")
+                     1, 1, 100000)
                 End If
                 Dim strnxtvalue As String
                 strnxtvalue = .GetNextValue(struniqueid, strPurpose)
