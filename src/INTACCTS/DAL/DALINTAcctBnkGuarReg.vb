@@ -140,7 +140,7 @@ Public Class DALINTAcctBnkGuarReg
     End Property
 #End Region
 
-#Region "Public Function SetNodeValue(ByVal XMLStr As String, ByVal TagName As String, ByVal value As String) As String"
+#Region "Public Function SetTagValue(ByVal XMLStr As String, ByVal TagName As String, ByVal value As String) As String"
     ''' <summary>
     ''' Replaces the content of the first element named TagName only. If the tag is absent, tag is
     ''' Nothing and the assignment throws NullReferenceException.
@@ -158,7 +158,7 @@ Public Class DALINTAcctBnkGuarReg
     End Function
 #End Region
 
-#Region " Public Function GetNodeValue(ByVal requestNode As String, ByVal nodeVal As String) As String"
+#Region " Public Function GetTagValue(ByVal Str As String, ByVal TagName As String) As String"
     ''' <summary>
     ''' Returns the inner markup of the first matching element, child tags included. A missing tag
     ''' and an empty tag both return "".
