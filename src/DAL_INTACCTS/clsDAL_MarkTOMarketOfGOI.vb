@@ -12,8 +12,8 @@ Imports THEMEPROCBSFRW.FRW.TTSeqCreator
 
 Namespace DAL_INTACCTS
 ''' <summary>
-''' Working data such as DSobj, colParam and StrLclRet lives in fields, so calls on one instance
-''' overwrite each other's state. Use an instance from one thread at a time.
+''' Working data such as DSobj, colParam and the parsed message lives in fields, so calls on one
+''' instance overwrite each other's state. Use an instance from one thread at a time.
 ''' </summary>
 Public Class clsDAL_MarkTOMarketOfGOI
 
@@ -66,8 +66,7 @@ Public Class clsDAL_MarkTOMarketOfGOI
     Public Function Fn_CUS_sConstIndividual(ByVal uniqueid As String) As String
         Try
             DSobj = objTxn.FuncSPRtnDS(uniqueid, "CUS_sConstIndividual")
-            StrRetValue = ObjTTdll.FnDSToXML(DSobj)
-            Return StrRetValue
+            Return ObjTTdll.FnDSToXML(DSobj)
         Catch ex As Exception
             Throw
         Finally
@@ -84,7 +83,6 @@ Public Class clsDAL_MarkTOMarketOfGOI
             colParam = New Collection
             colParam.Add(StrCheckSum)
             colParam.Add(cusid)
-            DSobj = New DataSet
             DSobj = objTxn.FuncSPRtnDS(uniqueid, "CUS_sSelCheckSum", colParam)
             If DSobj.Tables.Count > 0 Then
                 If DSobj.Tables(0).Rows.Count > 0 Then
@@ -115,8 +113,7 @@ Public Class clsDAL_MarkTOMarketOfGOI
             strxmlstring = ObjTTdll.FnDSToXML(ds)
             ' CBool throws InvalidCastException unless AllowOverride is "True", "False" or
             ' numeric.
-            StrLclRet = objBr.FnBrValidation(strscreen, strxmlstring, mode, struniqueid, strlang, CBool(AllowOverride), ScrXmlCaption, strCrtdDtTime, strCrtdBy, "", "")
-            Return StrLclRet
+            Return objBr.FnBrValidation(strscreen, strxmlstring, mode, struniqueid, strlang, CBool(AllowOverride), ScrXmlCaption, strCrtdDtTime, strCrtdBy, "", "")
         Catch ex As Exception
             Throw
         End Try
@@ -137,7 +134,6 @@ Public Class clsDAL_MarkTOMarketOfGOI
     Public Function Fn_sSelBrName(ByVal struniqueid As String, ByVal strBrID As String) As String()
         Dim StrLclRet(2) As String
         Try
-            DSobj = New DataSet
             colParam = New Collection
             colParam.Add(strBrID)
             DSobj = objTxn.FuncSPRtnDS(struniqueid, "SAM_sCOMBranchName", colParam)
@@ -191,7 +187,6 @@ Public Class clsDAL_MarkTOMarketOfGOI
             colParam = New Collection
             colParam.Add(strBrId)
             colParam.Add(strSellerCode)
-            DSobj = New DataSet
             DSobj = objTxn.FuncSPRtnDS(strUnqID, "FAM_sSELMasterCreation", colParam)
             If DSobj.Tables.Count <> 0 Then
                 ' These names are set only when a table comes back, so the XML root is DETAIL and

@@ -50,7 +50,6 @@ Public Class DAL_EducationAid
             ' left.
             colParam = New Collection
             colParam.Add(Slno)
-            DSObj = New DataSet
             DSObj = objTxn.FuncSPRtnDS(uniqueid, "Ho_sFtchEduAid", colParam)
             ' Checked before Tables(0), since indexing an empty table collection would throw.
             If DSObj.Tables.Count > 0 Then

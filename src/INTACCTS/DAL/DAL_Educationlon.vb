@@ -67,7 +67,6 @@ Public Class DAL_Educationlon
             ' Only the values collection is passed, so Slno binds by position to the procedure's
             ' first parameter.
             colParam.Add(Slno)
-            DSObj = New DataSet
             DSObj = objTxn.FuncSPRtnDS(uniqueid, "Ho_sFtchEduLon", colParam)
             If DSObj.Tables.Count > 0 Then
                 ' Only table 0 decides the status, but every table in the DataSet is passed to the

@@ -69,7 +69,6 @@ Public Class DAL_FundPosition
             ' Only the values collection is passed, so Slno binds by position to the procedure's
             ' first parameter.
             colParam.Add(Slno)
-            DSObj = New DataSet
             DSObj = objTxn.FuncSPRtnDS(uniqueid, "Ho_sFtchFndpsn", colParam)
             If DSObj.Tables.Count > 0 Then
                 ' Only table 0 decides the status, but every table in the DataSet is serialized.

@@ -126,7 +126,6 @@ Public Class DAL_Solatium
         Try
             colParam = New Collection
             colParam.Add(Slno)
-            DSObj = New DataSet
             DSObj = objTxn.FuncSPRtnDS(uniqueid, "HO_sFtchSolatium", colParam)
             If DSObj.Tables.Count > 0 Then
                 If DSObj.Tables(0).Rows.Count > 0 Then

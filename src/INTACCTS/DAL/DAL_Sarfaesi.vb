@@ -74,9 +74,7 @@ Public Class DAL_Sarfaesi
         Try
 
             DSobj = objTxn.FuncSPRtnDS(uniqueid, ("CUS_sConstIndividual"))
-            StrRetValue = ObjTTdll.FnDSToXML(DSobj)
-
-            Return StrRetValue
+            Return ObjTTdll.FnDSToXML(DSobj)
 
         Catch ex As Exception
             Throw
@@ -98,8 +96,6 @@ Public Class DAL_Sarfaesi
             ' Parameters go by position only, so the checksum must come before the customer ID.
             colParam.Add(StrCheckSum) '@CheckSum
             colParam.Add(cusid)
-
-            DSobj = New DataSet
 
             DSobj = objTxn.FuncSPRtnDS(uniqueid, "CUS_sSelCheckSum", colParam)
             If DSobj.Tables.Count > 0 Then
@@ -128,7 +124,6 @@ Public Class DAL_Sarfaesi
     Public Function FnCheckChildApprvl(ByVal struniqueid As String, ByVal strXML As String, ByVal AllowOverride As String, Optional ByVal ScrXmlCaption As String = "") As String()
         Dim objxml As New clsXMLMessage
         Dim strerrmsg As String
-        Dim StrLclRet(2) As String
         Try
             objxml.FuncGetXMLString(strXML, colnEntVar, ds, strerrmsg)
 
@@ -143,10 +138,7 @@ Public Class DAL_Sarfaesi
             strxmlstring = ObjTTdll.FnDSToXML(ds)
 
             'Modified on 21/01/2012
-            StrLclRet = objBr.FnBrValidation(strscreen, strxmlstring, mode, struniqueid, strlang, AllowOverride, ScrXmlCaption, strCrtdDtTime, strCrtdBy)
-
-
-            Return StrLclRet
+            Return objBr.FnBrValidation(strscreen, strxmlstring, mode, struniqueid, strlang, AllowOverride, ScrXmlCaption, strCrtdDtTime, strCrtdBy)
         Catch ex As Exception
 
             Throw
@@ -169,8 +161,6 @@ Public Class DAL_Sarfaesi
     Public Function Fn_sSelBrName(ByVal struniqueid As String, ByVal strBrID As String) As String()
         Dim StrLclRet(2) As String
         Try
-            DSobj = New DataSet
-
             colParam = New Collection
             colParam.Add(strBrID)                       '6 BRID
             DSobj = objTxn.FuncSPRtnDS(struniqueid, "SAM_sCOMBranchName", colParam)
@@ -234,9 +224,6 @@ Public Class DAL_Sarfaesi
             colParam = New Collection
             colParam.Add(strBrId)
             colParam.Add(strSellerCode)
-
-            DSobj = New DataSet
-
 
             DSobj = objTxn.FuncSPRtnDS(strUnqID, "FAM_sSELMasterCreation", colParam)
 

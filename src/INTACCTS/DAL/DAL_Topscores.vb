@@ -60,7 +60,6 @@ Public Class DAL_Topscores
             ' Added without a key, so only position identifies it and must match the procedure's
             ' parameter order.
             colParam.Add(Slno)
-            DSObj = New DataSet
             ''------- Accepts Two Arguments SPname and Collection object -----
             DSObj = objTxn.FuncSPRtnDS(uniqueid, "HO_sFtchTopScr", colParam)
             ' Only table 0 decides the outcome. Further tables appear in the XML but cannot by

@@ -49,7 +49,6 @@ Public Class DAL_Uniforms
             ' Slno is the only procedure parameter here. uniqueid is passed separately to
             ' FuncSPRtnDS.
             colParam.Add(Slno)
-            DSObj = New DataSet
             DSObj = objTxn.FuncSPRtnDS(uniqueid, "HO_sFtchUniform", colParam)
             ' Check the table count before reading Tables(0), because an empty set would throw on
             ' the index.
